@@ -1,0 +1,14 @@
+' Starts the app by setting DPI, visual style and text rendering defaults, then running Form1
+' until it closes.
+Module Program
+    <STAThread()>
+    Sub Main(ByVal args As String())
+        ' High DPI setup
+        Application.SetHighDpiMode(HighDpiMode.SystemAware)
+        Application.EnableVisualStyles()
+        Application.SetCompatibleTextRenderingDefault(False)
+
+        Application.Run(New Form1())
+    End Sub
+
+End Module
