@@ -4,7 +4,9 @@ Module Program
     <STAThread()>
     Sub Main(ByVal args As String())
         ' High DPI setup
+#If NETCOREAPP Then
         Application.SetHighDpiMode(HighDpiMode.SystemAware)
+#End If
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
 
