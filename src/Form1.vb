@@ -37,14 +37,16 @@ Public Class Form1
         Try
             ' Query the OS for physical disk drives only
             Dim query = "SELECT Model, SerialNumber FROM Win32_DiskDrive"
-            Using searcher As New ManagementObjectSearcher(query)
-                For Each disk As ManagementObject In searcher.Get()
-                    ' A null serial becomes N/A before trimming, and one that trims to empty is
-                    ' mapped to N/A when the row is added.
-                    Dim serial As String = CStr(If(disk("SerialNumber"), "N/A")).Trim()
-                    Dim model As String = CStr(disk("Model")).Trim()
+            Using searcher As New ManagementObjectSearcher(query), disks = searcher.Get()
+                For Each disk As ManagementObject In disks
+                    Using disk
+                        ' A null serial becomes N/A before trimming, and one that trims to empty is
+                        ' mapped to N/A when the row is added.
+                        Dim serial As String = CStr(If(disk("SerialNumber"), "N/A")).Trim()
+                        Dim model As String = CStr(disk("Model")).Trim()
 
-                    AddRow(model, If(serial = "", "N/A", serial))
+                        AddRow(model, If(serial = "", "N/A", serial))
+                    End Using
                 Next
             End Using
         Catch ex As Exception

@@ -12,7 +12,7 @@ Namespace System.Management
             queryText = query
         End Sub
 
-        Public Function [Get]() As List(Of ManagementObject)
+        Public Function [Get]() As ManagementObjectCollection
             Dim match = Regex.Match(queryText, "^\s*SELECT\s+(.+?)\s+FROM\s+(\w+)\s*$", RegexOptions.IgnoreCase)
             If Not match.Success OrElse Not match.Groups(2).Value.Equals("Win32_DiskDrive", StringComparison.OrdinalIgnoreCase) Then
                 Throw New ArgumentException("Invalid query: " & queryText)
@@ -23,7 +23,7 @@ Namespace System.Management
             Dim entries = Directory.GetDirectories(blockDir)
             Array.Sort(entries, StringComparer.Ordinal)
 
-            Dim disks As New List(Of ManagementObject)
+            Dim disks As New ManagementObjectCollection
             For Each entry In entries
                 If Not Directory.Exists(Path.Combine(entry, "device")) Then Continue For
                 Dim values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
@@ -51,7 +51,18 @@ Namespace System.Management
         End Sub
     End Class
 
+    ' The stand-in holds no native handles, so its Dispose methods have nothing to release.
+    Public Class ManagementObjectCollection
+        Inherits List(Of ManagementObject)
+        Implements IDisposable
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+
     Public Class ManagementObject
+        Implements IDisposable
+
         Private ReadOnly values As Dictionary(Of String, Object)
 
         Friend Sub New(values As Dictionary(Of String, Object))
@@ -63,5 +74,8 @@ Namespace System.Management
                 Return values(propertyName)
             End Get
         End Property
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 End Namespace
